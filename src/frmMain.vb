@@ -278,9 +278,6 @@ Public Class frmMain
     Private Sub RestoreFromTray()
         Me.Visible = True
         TrayIcon.Visible = False
-        ' Because the previous state is already Normal, the Resize raised by the next line sees no
-        ' change from Minimized and skips its own restore branch.
-        _PrevWindowState = FormWindowState.Normal
         Me.WindowState = FormWindowState.Normal
     End Sub
 
