@@ -17,7 +17,7 @@ Friend Class ItunesProcess
         ' path, so the test host can't start it itself and still find it by name.
         _Shell = Process.Start(New ProcessStartInfo("sh", "-c ""'" & start & "' >/dev/null 2>&1 & echo $!; wait""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         _Id = CInt(_Shell.StandardOutput.ReadLine())
-        PumpUntil(Function() Process.GetProcessesByName("iTunes").Length > 0)
+        PumpUntil(Function() New cITunes().pIsRunning)
         App = CreateObject("iTunes.Application")
         App.SoundVolume = pVolume
     End Sub
