@@ -67,12 +67,15 @@ Module modBackground
     Friend Sub GetComboSelectedObject(pCombo As ComboBox, ByRef pObject As Object)
 
         Dim iIndex As Integer = -1
+        Dim pArgs As Object() = New Object() {pCombo, pObject}
 
         If pCombo.InvokeRequired Then
             Try
                 ' AddressOf binds to this ByRef overload because its parameters match
-                ' delComboBoxSelectedObject. The second call then finds InvokeRequired false.
-                pCombo.Invoke(New delComboBoxSelectedObject(AddressOf GetComboSelectedObject), New Object() {pCombo, pObject})
+                ' delComboBoxSelectedObject. The second call then finds InvokeRequired false, and
+                ' its item comes back in the argument array.
+                pCombo.Invoke(New delComboBoxSelectedObject(AddressOf GetComboSelectedObject), pArgs)
+                pObject = pArgs(1)
             Catch ex As Exception
                 ' do nothing
             End Try

@@ -211,4 +211,20 @@ Public Class JobTests
         Assert.True(closed)
     End Sub
 
+    <Fact>
+    Public Sub ComboItemReachesAWorkerThread()
+        Dim item As Object = Nothing
+
+        Using combo As New ComboBox
+            combo.Items.AddRange({"a", "b"})
+            combo.CreateControl()
+            combo.SelectedIndex = 1
+            Dim worker As New Threading.Thread(Sub() GetComboSelectedObject(combo, item))
+            worker.Start()
+            PumpUntil(Function() Not worker.IsAlive)
+        End Using
+
+        Assert.Equal("b", item)
+    End Sub
+
 End Class
