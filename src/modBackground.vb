@@ -67,9 +67,9 @@ Module modBackground
     Friend Sub GetComboSelectedObject(pCombo As ComboBox, ByRef pObject As Object)
 
         Dim iIndex As Integer = -1
-        Dim pArgs As Object() = New Object() {pCombo, pObject}
 
         If pCombo.InvokeRequired Then
+            Dim pArgs As Object() = New Object() {pCombo, pObject}
             Try
                 ' AddressOf binds to this ByRef overload because its parameters match
                 ' delComboBoxSelectedObject. The second call then finds InvokeRequired false, and
