@@ -22,7 +22,7 @@ Public Class frmAbout
         lblTag.Text = oGlobal.appTag
         lblAuthor.Text = "By " & oGlobal.appAuthor
         lblCopyright.Text = oGlobal.appCopyright
-        lblBasedOn.Text = $"Based on research and a hunch by ForumHelper at the Apple Support Communities"
+        lblBasedOn.Text = "Based on research and a hunch by ForumHelper at the Apple Support Communities"
         lblVersion.Text = oGlobal.pVersionString
         lnkEmail.Text = oGlobal.appEmail
 
@@ -49,15 +49,15 @@ Public Class frmAbout
         Dim sb As New StringBuilder
 
         sb.AppendLine("Testing help by:")
-        sb.AppendLine($"Pat Miller, Sam Carter, Devika, Chris Walker")
+        sb.AppendLine("Pat Miller, Sam Carter, Devika, Chris Walker")
         sb.AppendLine("")
-        sb.AppendLine($"Various forum threads:")
-        sb.AppendLine($"https://discussions.apple.com/thread/251214360")
-        sb.AppendLine($"https://www.reddit.com/r/HomePod/comments/eq4lg3/itunes_and_homepod_constantly_disconnect/")
-        sb.AppendLine($"https://forums.macrumors.com/threads/homepod-stops-playing-music-from-itunes-windows.2215843/")
+        sb.AppendLine("Various forum threads:")
+        sb.AppendLine("https://discussions.apple.com/thread/251214360")
+        sb.AppendLine("https://www.reddit.com/r/HomePod/comments/eq4lg3/itunes_and_homepod_constantly_disconnect/")
+        sb.AppendLine("https://forums.macrumors.com/threads/homepod-stops-playing-music-from-itunes-windows.2215843/")
         sb.AppendLine("")
-        sb.AppendLine($"iTunes COM documentation:")
-        sb.AppendLine($"http://www.com-docs.example/iTunesControl/main.html")
+        sb.AppendLine("iTunes COM documentation:")
+        sb.AppendLine("http://www.com-docs.example/iTunesControl/main.html")
 
         ' AppendLine ends every line with a newline, including the last.
         Return sb.ToString
