@@ -156,8 +156,6 @@ Public Class frmMain
     End Sub
 
     Private Sub cmdAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAbout.Click
-        Dim viAbout As New frmAbout()
-
         frmAbout.ShowDialog()
         My.Forms.frmAbout = Nothing
     End Sub
