@@ -11,9 +11,6 @@ Module modForms
 
     Public Sub IntegerKeyPress(sender As Object, e As KeyPressEventArgs)
 
-        Dim tbNumeric As TextBox
-
-        tbNumeric = CType(sender, TextBox)
         ' Control characters such as Backspace pass, so editing still works. Only keystrokes are
         ' filtered, which is why RangeCheck validates the final text.
         If Not (Char.IsDigit(e.KeyChar) Or Char.IsControl(e.KeyChar)) Then
