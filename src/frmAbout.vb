@@ -39,9 +39,7 @@ Public Class frmAbout
     End Sub
 
     Private Sub lnkEmail_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkEmail.LinkClicked
-        Dim email As String = oGlobal.appEmail
-
-        LaunchEmail(email)
+        LaunchEmail(oGlobal.appEmail)
 
     End Sub
 
