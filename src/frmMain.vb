@@ -179,8 +179,7 @@ Public Class frmMain
     End Sub
 
     Private Sub mSetTimer()
-        Dim interval As Integer = 30
-        interval = CInt(txtSeconds.Text)
+        Dim interval As Integer = CInt(txtSeconds.Text)
         ' Seconds become milliseconds, e.g. the default 20 gives 20000. Where the text is edited,
         ' RangeCheck runs first, so the value is 5 to 90 there.
         Timer1.Interval = interval * 1000
