@@ -195,8 +195,7 @@ Public Class frmMain
         Dim percentAdjustment As Integer = 0
         Dim adjustedVolume As Integer = 0
         Dim adjustmentCount As String = ""
-        Const patternAdjust1 As String = "Set to {0}%, then back to {1}% at {2:T}."
-        Const patternAdjust2 As String = "{1}{0}Volume adjusted at {2:T}"
+        Const patternAdjust As String = "Set to {0}%, then back to {1}% at {2:T}."
 
         If Not _iTunes.pIsRunning Then Return
 
@@ -249,7 +248,7 @@ Public Class frmMain
         ' pLastError is read after both volume writes, so an error from either replaces the
         ' summary line. The count below still increases.
         If _iTunes.pLastError.Length = 0 Then
-            adjustmentTimeString = String.Format(patternAdjust1, adjustedVolume, currentVolume, _LastAdjustmentTime)
+            adjustmentTimeString = String.Format(patternAdjust, adjustedVolume, currentVolume, _LastAdjustmentTime)
         Else
             adjustmentTimeString = _iTunes.pLastError
         End If
