@@ -222,7 +222,7 @@ Public Class frmMain
         ' only matter for values outside those ranges.
         adjustedVolume = CInt(IIf(adjustedVolume > 100, 100, adjustedVolume))
 
-        'ajdust the volume
+        'adjust the volume
         _iTunes.pVolume = adjustedVolume
 
         'for informational purposes (normally will be the same as adjustedVolume)
